@@ -33,7 +33,7 @@ Namespace Classes.Commands
             Globals.CommandInit(_deal, _input)
         End Sub
 
-        Public Function GetXml() As String
+        Public Function GetXml() As String Implements ICommand.GetXml
             Dim output As String = _input.GetXml()
             Globals.Opener.txtRequestXML.Text = output
             Return output
@@ -41,6 +41,25 @@ Namespace Classes.Commands
 
         Public Function IsSupported() As Boolean Implements ICommand.IsSupported
             Return True
+        End Function
+
+        ''' <summary>
+        ''' Builds the request from the function input, shows and logs it, and sends it through
+        ''' ExecuteXml. In build-only mode it returns 0 without sending.
+        ''' </summary>
+        Public Function Execute(ByRef deal As RequestTreatment) As Integer Implements ICommand.Execute
+            _pFunctionInput = Globals.FunctionInput
+            Command = _pFunctionInput.ApiFunctionCode.ToString
+            TerminalId = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalID, "")
+            TimeoutInSeconds = _pFunctionInput.TimeoutInSeconds
+            Amount = _pFunctionInput.Amount
+
+            Globals.Opener.ClearOutputFields()
+            BuildRequestXml()
+            Globals.Opener.txtRequestXML.Text = RequestXML
+            Globals.Opener.AddToLog(RequestXML, True)
+            If _pFunctionInput.IsBuildXmlOnly Then Return SmartRetailReturnCode.SRCodesIns.iSuccess
+            Return ExecuteXml(RequestXML)
         End Function
 
         Private Function GetPropertyValue(value As String, [property] As String) As String

@@ -35,7 +35,7 @@ Namespace Classes.Commands
             Return True
         End Function
 
-        Public Function Execute(ByRef deal As RequestTreatment) As Integer
+        Public Function Execute(ByRef deal As RequestTreatment) As Integer Implements ICommand.Execute
 
             Globals.CommandInit(deal, _input)
             _pFunctionInput = Globals.FunctionInput
@@ -98,7 +98,7 @@ Namespace Classes.Commands
         End Function
 
 
-        Public Function GetXml() As String
+        Public Function GetXml() As String Implements ICommand.GetXml
             Dim output As String = _input.GetXml()
             Globals.Opener.txtRequestXML.Text = output
             Return output

@@ -1,0 +1,66 @@
+''' <summary>
+''' The main window: the request fields in a property grid, and what each function sends and gets
+''' back.
+''' </summary>
+Public Class FrmMain
+
+    Public Sub New()
+        InitializeComponent()
+        Opener = Me
+        pgFunctionInput.SelectedObject = FunctionInput
+    End Sub
+
+    Public Property ResultCode As Integer
+        Get
+            Return CInt(Val(txtResultCode.Text))
+        End Get
+        Set(value As Integer)
+            txtResultCode.Text = value.ToString
+        End Set
+    End Property
+
+    Public Property ResultDescription As String
+        Get
+            Return txtResultDescription.Text
+        End Get
+        Set(value As String)
+            txtResultDescription.Text = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Adds a line to the log, with the time in front when withTime is True.
+    ''' </summary>
+    Public Sub AddToLog(text As String, withTime As Boolean)
+        txtLog.AppendText(If(withTime, Date.Now.ToString("HH:mm:ss") & " ", "") & text & Environment.NewLine)
+    End Sub
+
+    ''' <summary>
+    ''' Empties the response, transaction id, both receipts, the XML viewer and the result.
+    ''' </summary>
+    Public Sub ClearOutputFields()
+        txtResponse.Clear()
+        txtTransactionId.Clear()
+        txtCustomerReceipt.Clear()
+        txtMerchantReceipt.Clear()
+        txtXmlViewer.Clear()
+        txtResultCode.Clear()
+        txtResultDescription.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the text indented when it is XML, and as it is otherwise.
+    ''' </summary>
+    Public Sub DisplayXmlOnXmlViewer(xml As String)
+        Try
+            txtXmlViewer.Text = XElement.Parse(xml).ToString
+        Catch ex As Exception
+            txtXmlViewer.Text = xml
+        End Try
+    End Sub
+
+    Public Sub DisplayHTTPRequestOnXmlViewer(url As String)
+        txtXmlViewer.Text = url
+    End Sub
+
+End Class

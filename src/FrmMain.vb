@@ -4,10 +4,47 @@
 ''' </summary>
 Public Class FrmMain
 
+    Private ReadOnly _deal As New CaspitPayment.RequestTreatment
+
     Public Sub New()
         InitializeComponent()
         Opener = Me
         pgFunctionInput.SelectedObject = FunctionInput
+    End Sub
+
+    ''' <summary>
+    ''' A new command for the function chosen in the property grid.
+    ''' </summary>
+    Private Function NewCommand() As Interfaces.ICommand
+        Select Case FunctionInput.ApiFunctionCode
+            Case CEnums.Functions.ZennotraMiniDisplay : Return New Classes.Commands.CommandZennotraMiniDisplay
+            Case CEnums.Functions.ZennotraMiniInput : Return New Classes.Commands.CommandZennotraMiniInput
+            Case CEnums.Functions.ZennotraMiniGeneric : Return New Classes.Commands.CommandZennotraMiniGeneric
+            Case CEnums.Functions.ZennotraMiniCommit : Return New Classes.Commands.CommandZennotraMiniCommit
+            Case CEnums.Functions.ZennotraMiniPinPadConfiguration : Return New Classes.Commands.CommandZennotraMiniPinPadConfiguration
+            Case CEnums.Functions.ZennotraMiniTransactionQuery : Return New Classes.Commands.CommandZennotraMiniTransactionQuery
+            Case CEnums.Functions.CheckPinPadConnection : Return New Classes.Commands.CommandCheckPinPadConnection
+            Case CEnums.Functions.Swipe : Return New Classes.Commands.CommandSwipe
+            Case CEnums.Functions.PaymentSyncPcl : Return New Classes.Commands.CommandPaymentSyncPcl
+        End Select
+        Return Nothing
+    End Function
+
+    Private Sub ShowResult(code As Integer)
+        ResultCode = code
+        ResultDescription = ErrorHandler.GetResultDescription(code)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the function chosen in the property grid and shows the code it returns.
+    ''' </summary>
+    Friend Sub ExecuteFunction()
+        FunctionInput.Command = NewCommand()
+        ShowResult(FunctionInput.Command.Execute(_deal))
+    End Sub
+
+    Private Sub btnExecute_Click(sender As Object, e As EventArgs) Handles btnExecute.Click
+        ExecuteFunction()
     End Sub
 
     Public Property ResultCode As Integer

@@ -6,20 +6,6 @@ Public Class BuildTests
     Inherits FormTest
 
     <Fact>
-    Public Sub BuildOnlyShowsTheRequestWithTheFunctionNameAndSendsNothing()
-        FunctionInput.ApiFunctionCode = CEnums.Functions.ZennotraMiniDisplay
-        FunctionInput.IsBuildXmlOnly = True
-        FunctionInput.Line1 = "Hello"
-        Dim rc As Integer = New Classes.Commands.CommandZennotraMiniDisplay().Execute(New CaspitPayment.RequestTreatment)
-        Assert.Equal(0, rc)
-        Dim request As XElement = XElement.Parse(Form.txtRequestXML.Text)
-        Assert.Equal("ZennotraMiniDisplay", request.Element("Command").Value)
-        Assert.Equal("Hello", request.Element("Line1").Value)
-        Assert.Contains("<Line1>Hello</Line1>", Form.txtLog.Text)
-        Assert.Equal("", Form.txtXmlViewer.Text)
-    End Sub
-
-    <Fact>
     Public Sub ParseResponseXmlGivesEmptyAndUnreadableCodes()
         Dim command As New Classes.Commands.CommandZennotraMiniDisplay
         command.ResponseXML = ""

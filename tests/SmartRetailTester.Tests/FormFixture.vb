@@ -18,4 +18,15 @@ Public MustInherit Class FormTest
         Form.CheckBoxSetPinPadConfiguration2.Checked = False
         CaspitPayment.PinpadStandIn.Restart()
     End Sub
+
+    ''' <summary>Chooses the function in the grid and runs it as the Execute button does.</summary>
+    Protected Function Execute(func As CEnums.Functions) As Integer
+        FunctionInput.ApiFunctionCode = func
+        Form.ExecuteFunction()
+        Return Form.ResultCode
+    End Function
+
+    Protected Function Viewer() As XElement
+        Return XElement.Parse(Form.txtXmlViewer.Text)
+    End Function
 End Class

@@ -47,6 +47,65 @@ Public Class FrmMain
         ExecuteFunction()
     End Sub
 
+    Private Function QaFilePath() As String
+        Return UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.sQAFile, "Qa.XML")
+    End Function
+
+    Private Function SelectedQaRow() As DataGridViewRow
+        Return If(dgvQa.SelectedRows.Count = 0, Nothing, dgvQa.SelectedRows(0))
+    End Function
+
+    ''' <summary>
+    ''' Lists the tests of the QA file in the grid.
+    ''' </summary>
+    Friend Sub LoadQaFile()
+        dgvQa.Rows.Clear()
+        ShowResult(New cQaFile(QaFilePath, dgvQa).ParseQaFile())
+    End Sub
+
+    ''' <summary>
+    ''' Sends the selected test's request XML through the function chosen in the property grid.
+    ''' </summary>
+    Friend Sub RunQaTest()
+        Dim row As DataGridViewRow = SelectedQaRow()
+        If row Is Nothing Then Return
+        ShowResult(NewCommand().ExecuteXml(New cQaFile(QaFilePath).GetTestRequestXml(CStr(row.Cells(0).Value))))
+    End Sub
+
+    Friend Sub DeleteQaTest()
+        Dim row As DataGridViewRow = SelectedQaRow()
+        If row Is Nothing Then Return
+        Call New cQaFile(QaFilePath).DeleteRequestXml(CStr(row.Cells(0).Value))
+        LoadQaFile()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the selected row's edited description to the QA file.
+    ''' </summary>
+    Friend Sub RenameQaTest()
+        dgvQa.EndEdit()
+        Dim row As DataGridViewRow = SelectedQaRow()
+        If row Is Nothing Then Return
+        Call New cQaFile(QaFilePath).RenameRequestXmlDecsription(CStr(row.Cells(0).Value), CStr(row.Cells(1).Value))
+        LoadQaFile()
+    End Sub
+
+    Private Sub btnQaLoad_Click(sender As Object, e As EventArgs) Handles btnQaLoad.Click
+        LoadQaFile()
+    End Sub
+
+    Private Sub btnQaRun_Click(sender As Object, e As EventArgs) Handles btnQaRun.Click
+        RunQaTest()
+    End Sub
+
+    Private Sub btnQaDelete_Click(sender As Object, e As EventArgs) Handles btnQaDelete.Click
+        DeleteQaTest()
+    End Sub
+
+    Private Sub btnQaRename_Click(sender As Object, e As EventArgs) Handles btnQaRename.Click
+        RenameQaTest()
+    End Sub
+
     Public Property ResultCode As Integer
         Get
             Return CInt(Val(txtResultCode.Text))

@@ -90,6 +90,78 @@ Public Class FrmMain
         LoadQaFile()
     End Sub
 
+    Private Function NewHttpRequest() As Classes.CHttpRequest
+        Return New Classes.CHttpRequest With {
+            .TerminalIpAddress = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalIP, ""),
+            .TerminalId = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalID, "")}
+    End Function
+
+    ''' <summary>
+    ''' Sends a sale built as INT_IN from the request fields to the terminal.
+    ''' </summary>
+    Friend Sub PaymentSync()
+        Dim intIn As New Classes.CIntIn
+        intIn.ClearFields()
+        With FunctionInput
+            intIn.Surcharge = .Surcharge
+            intIn.Line1 = .Line1
+            intIn.Line2 = .Line2
+            intIn.Line3 = .Line3
+            intIn.Line4 = .Line4
+            intIn.Align1 = .Align1
+            intIn.Align2 = .Align2
+            intIn.Align3 = .Align3
+            intIn.Align4 = .Align4
+            intIn.Amount = .Amount
+            intIn.StarsAmount = .StarsAmount
+            intIn.TransactionType = CInt(Val(.TransactionType))
+            intIn.CreditTerm = .CreditTerm
+            intIn.CurrencyCode = .CurrencyCode
+            intIn.AuthorizationNumber = If(.AuthorizationNumber, "")
+            intIn.NoPayments = .NoPayments
+            intIn.FirstPayment = .FirstPayment
+            intIn.NotFirstPayment = .NotFirstPayment
+            intIn.J = .J
+            intIn.CardNumber = If(.CardNumber, "")
+            intIn.Track2 = If(.Track2, "")
+            intIn.ID = .Id
+            intIn.TransactionCode = .PanEntryModeEntryMode
+            intIn.AddOnData = If(.Zdata, "")
+            intIn.UserData = If(.XField, "")
+        End With
+        intIn.TerminalId = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalID, "")
+        If intIn.Track2 <> "" Then
+            intIn.BuildINT_INWithTrack2()
+        Else
+            intIn.BuildINT_IN()
+        End If
+        AddToLog(intIn.INT_IN, True)
+        Dim intOt As String = ""
+        ShowResult(NewHttpRequest().PaymentSync(intIn.INT_IN, intOt))
+    End Sub
+
+    Friend Sub ShvaFullCommunication()
+        Dim statisNis As String = ""
+        Dim statisDollar As String = ""
+        ShowResult(NewHttpRequest().ShvaFullCommunication(statisNis, statisDollar))
+    End Sub
+
+    Friend Sub CheckPosConnection()
+        ShowResult(NewHttpRequest().CheckPosConnection())
+    End Sub
+
+    Private Sub btnPaymentSync_Click(sender As Object, e As EventArgs) Handles btnPaymentSync.Click
+        PaymentSync()
+    End Sub
+
+    Private Sub btnShvaFullCommunication_Click(sender As Object, e As EventArgs) Handles btnShvaFullCommunication.Click
+        ShvaFullCommunication()
+    End Sub
+
+    Private Sub btnCheckPosConnection_Click(sender As Object, e As EventArgs) Handles btnCheckPosConnection.Click
+        CheckPosConnection()
+    End Sub
+
     Private Sub btnQaLoad_Click(sender As Object, e As EventArgs) Handles btnQaLoad.Click
         LoadQaFile()
     End Sub

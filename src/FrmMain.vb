@@ -150,6 +150,26 @@ Public Class FrmMain
         ShowResult(NewHttpRequest().CheckPosConnection())
     End Sub
 
+    ''' <summary>
+    ''' Prints the customer receipt, cuts the paper and prints the merchant receipt.
+    ''' </summary>
+    Friend Sub PrintReceipts()
+        Dim printer As New Classes.CPosPrinter(Application.StartupPath)
+        printer.RTL = True
+        For Each line As String In txtCustomerReceipt.Lines
+            printer.WriteLine(line)
+        Next
+        printer.CutPaper()
+        For Each line As String In txtMerchantReceipt.Lines
+            printer.WriteLine(line)
+        Next
+        printer.EndDoc()
+    End Sub
+
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        PrintReceipts()
+    End Sub
+
     Private Sub btnPaymentSync_Click(sender As Object, e As EventArgs) Handles btnPaymentSync.Click
         PaymentSync()
     End Sub

@@ -129,7 +129,8 @@ Public Class FrmMain
             intIn.AddOnData = If(.Zdata, "")
             intIn.UserData = If(.XField, "")
         End With
-        intIn.TerminalId = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalID, "")
+        Dim terminal As Classes.CHttpRequest = NewHttpRequest()
+        intIn.TerminalId = terminal.TerminalId
         If intIn.Track2 <> "" Then
             intIn.BuildINT_INWithTrack2()
         Else
@@ -137,7 +138,7 @@ Public Class FrmMain
         End If
         AddToLog(intIn.INT_IN, True)
         Dim intOt As String = ""
-        ShowResult(NewHttpRequest().PaymentSync(intIn.INT_IN, intOt))
+        ShowResult(terminal.PaymentSync(intIn.INT_IN, intOt))
     End Sub
 
     Friend Sub ShvaFullCommunication()

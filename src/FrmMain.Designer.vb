@@ -367,7 +367,7 @@ Partial Class FrmMain
         'FrmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1280, 860)
         Me.Controls.Add(Me.txtLog)
         Me.Controls.Add(Me.lblLog)

@@ -142,4 +142,17 @@ Public Class FunctionTests
         FunctionInput.IsBuildXmlOnly = False
         Assert.NotEqual(0, Execute(Functions.ZennotraMiniTransactionQuery))
     End Sub
+
+    <Theory>
+    <InlineData(GetType(Classes.Commands.CommandZennotraMiniDisplay))>
+    <InlineData(GetType(Classes.Commands.CommandZennotraMiniInput))>
+    <InlineData(GetType(Classes.Commands.CommandZennotraMiniGeneric))>
+    <InlineData(GetType(Classes.Commands.CommandZennotraMiniCommit))>
+    <InlineData(GetType(Classes.Commands.CommandZennotraMiniTransactionQuery))>
+    <InlineData(GetType(Classes.Commands.CommandCheckPinPadConnection))>
+    <InlineData(GetType(Classes.Commands.CommandSwipe))>
+    <InlineData(GetType(Classes.Commands.CommandPaymentSyncPcl))>
+    Public Sub ARequestThePinpadCannotReadGivesThePinpadsCode(command As Type)
+        Assert.Equal(1, CType(Activator.CreateInstance(command), Interfaces.ICommand).ExecuteXml("not xml"))
+    End Sub
 End Class

@@ -99,6 +99,7 @@ Namespace Classes.Commands
                 Opener.AddToLog(ex.Message, True)
                 rc = 20023
             End Try
+            If rc <> 0 Then Return rc
             ResponseXML = response
             rc = ParseResponseXml()
             If rc = 0 Then rc = XmlParse()

@@ -94,8 +94,9 @@ Namespace Classes.Commands
         End Function
 
         ''' <summary>
-        ''' The value returned is decided by the response. An empty response gives 10053. Otherwise
-        ''' ParseResponseXml runs, and XmlParse runs only if that succeeds.
+        ''' A failed send returns its code. Otherwise the value returned is decided by the response:
+        ''' an empty response gives 10053, else ParseResponseXml runs, and XmlParse runs only if that
+        ''' succeeds.
         ''' </summary>
         Public Function ExecuteXml(ByVal xml As String) As Integer Implements ICommand.ExecuteXml
             ' printer
@@ -108,6 +109,8 @@ Namespace Classes.Commands
                 Globals.Opener.AddToLog(ex.Message, True)
                 iReturnCode = 20023
             End Try
+
+            If iReturnCode <> SmartRetailReturnCode.SRCodesIns.iSuccess Then Return iReturnCode
 
             ResponseXML = strResponseXml
             ' An empty response skips parsing entirely, so the form fields keep their previous

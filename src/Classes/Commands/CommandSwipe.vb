@@ -66,10 +66,11 @@ Namespace Classes.Commands
                 iReturnCode = 20023
             End Try
 
+            ' A failed send returns its code without parsing.
+            If iReturnCode <> SmartRetailReturnCode.SRCodesIns.iSuccess Then Return iReturnCode
+
             ResponseXML = _output.Xml
 
-            ' The parse result replaces the transaction return code. After an exception, whatever
-            ' _output holds is still parsed.
             iReturnCode = ParseResponseXml()
             If iReturnCode = SmartRetailReturnCode.SRCodesIns.iSuccess Then iReturnCode = XmlParse()
 
@@ -89,6 +90,8 @@ Namespace Classes.Commands
                 Globals.Opener.AddToLog(ex.Message, True)
                 iReturnCode = 20023
             End Try
+
+            If iReturnCode <> SmartRetailReturnCode.SRCodesIns.iSuccess Then Return iReturnCode
 
             ResponseXML = strResponseXml
             iReturnCode = ParseResponseXml()

@@ -112,6 +112,9 @@ Namespace Classes.Commands
                 Opener.AddToLog(ex.Message, True)
                 rc = 20023
             End Try
+            If rc <> 0 Then
+                Return rc
+            End If
             ResponseXML = response
             rc = ParseResponseXml()
             If rc = 0 Then

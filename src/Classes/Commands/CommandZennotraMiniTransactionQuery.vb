@@ -69,10 +69,11 @@ Namespace Classes.Commands
                 rc = 20023
             End Try
 
-            ' The form shows the send's code. The value returned comes from parsing below, which
-            ' runs whether or not the send succeeded.
+            ' The form shows the send's code. A failed send returns it; otherwise the value
+            ' returned comes from parsing below.
             Opener.ResultCode = rc
             Opener.ResultDescription = Globals.ErrorHandler.GetResultDescription(rc)
+            If rc <> 0 Then Return rc
 
             rc = ParseResponseXml()
             If (rc = 0) Then rc = XmlParse()
@@ -92,6 +93,7 @@ Namespace Classes.Commands
                 Opener.AddToLog(ex.Message, True)
                 rc = 20023
             End Try
+            If rc <> 0 Then Return rc
             rc = ParseResponseXml()
             If rc = 0 Then rc = XmlParse()
             Return rc

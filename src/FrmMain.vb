@@ -93,6 +93,8 @@ Public Class FrmMain
     Private Function NewHttpRequest() As Classes.CHttpRequest
         Return New Classes.CHttpRequest With {
             .TerminalIpAddress = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalIP, ""),
+            .TerminalTcpPortNumber = CInt(UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalPort, "80")),
+            .TimeoutInSeconds = FunctionInput.TimeoutInSeconds,
             .TerminalId = UtilsLib.UtilsL.ConfigIniValue(UtilsLib.UtilsL.ConfigIniType.TerminalID, "")}
     End Function
 

@@ -14,7 +14,7 @@ Public Class CHttpRequest
 
     Function PaymentSync(sIntIn As String, ByRef sIntOt As String) As Short
         Dim sCall As String
-        sCall = "http://" & TerminalIpAddress & "/CASPITPAYMENTSYNC?TERMINALID=" & TerminalId & "&INT_IN=" & sIntIn & "&RANDOM=123456"
+        sCall = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITPAYMENTSYNC?TERMINALID=" & TerminalId & "&INT_IN=" & Uri.EscapeDataString(sIntIn) & "&RANDOM=123456"
         Opener.DisplayHTTPRequestOnXmlViewer(sCall)
         ' Lets the viewer repaint before GetResponse blocks the UI thread while waiting for the
         ' terminal.
@@ -24,6 +24,7 @@ Public Class CHttpRequest
             Dim hwrq As HttpWebRequest = CType(WebRequest.Create(sCall), HttpWebRequest)
             ' Each call opens its own connection and closes it after the reply.
             hwrq.KeepAlive = False
+            If TimeoutInSeconds > 0 Then hwrq.Timeout = TimeoutInSeconds * 1000
             Dim hwrp As WebResponse = hwrq.GetResponse()
             Dim postreqreaderstream As System.IO.Stream = hwrp.GetResponseStream()
             Dim objReader As New System.IO.StreamReader(postreqreaderstream)
@@ -43,11 +44,12 @@ Public Class CHttpRequest
 
     Function ShvaFullCommunication(ByRef sStatisNis As String, ByRef sStatisDollar As String) As Short
         Dim sCall As String
-        sCall = "http://" & TerminalIpAddress & "/CASPITSHVAFULLCOMMUNICATION?TERMINALID=" & TerminalId & "&RANDOM=123456"
+        sCall = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITSHVAFULLCOMMUNICATION?TERMINALID=" & TerminalId & "&RANDOM=123456"
         Debug.Print(sCall)
         Try
             Dim hwrq As HttpWebRequest = CType(WebRequest.Create(sCall), HttpWebRequest)
             hwrq.KeepAlive = False
+            If TimeoutInSeconds > 0 Then hwrq.Timeout = TimeoutInSeconds * 1000
             ' A redirect reply is not followed; only this first response is read and shown.
             hwrq.AllowAutoRedirect = False
             Dim hwrp As WebResponse = hwrq.GetResponse()
@@ -69,11 +71,12 @@ Public Class CHttpRequest
     ''' </summary>
     Function CheckPosConnection() As Short
         Dim sCall As String
-        sCall = "http://" & TerminalIpAddress & "/CASPITCHECKPOSCONNECTION?TERMINALID=" & TerminalId & "&RANDOM=123456"
+        sCall = "http://" & TerminalIpAddress & ":" & TerminalTcpPortNumber & "/CASPITCHECKPOSCONNECTION?TERMINALID=" & TerminalId & "&RANDOM=123456"
         Debug.Print(sCall)
         Try
             Dim hwrq As HttpWebRequest = CType(WebRequest.Create(sCall), HttpWebRequest)
             hwrq.KeepAlive = False
+            If TimeoutInSeconds > 0 Then hwrq.Timeout = TimeoutInSeconds * 1000
             Dim hwrp As WebResponse = hwrq.GetResponse()
             Dim postreqreaderstream As System.IO.Stream = hwrp.GetResponseStream()
             Dim objReader As System.IO.StreamReader

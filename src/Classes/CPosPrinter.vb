@@ -58,6 +58,7 @@ Namespace Classes
             p.PaintPicture(pic, p.CurrentX, p.CurrentY, Single.NaN, Single.NaN, 0.0F, 0.0F, Single.NaN, Single.NaN)
             ' CurrentY moves down by the image Height so the next output starts below the picture.
             p.CurrentY += pic.Height
+            pic.Dispose()
         End Sub
 
         Public Sub PrintImage(img As Image)

@@ -12,6 +12,7 @@ Namespace UtilsLib
             POS_ID
             sQAFile
             TerminalIP
+            TerminalPort
         End Enum
 
         ''' <summary>

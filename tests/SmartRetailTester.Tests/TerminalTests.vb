@@ -5,28 +5,31 @@ Imports SmartRetailTester.Classes
 Public Class TerminalTests
     Inherits FormTest
 
-    Private Shared Function FreeLoopbackAddress() As String
+    Private Shared Function FreeLoopbackPort() As Integer
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
         probe.Stop()
-        Return "127.0.0.1:" & port
+        Return port
     End Function
 
     <Fact>
     Public Sub SaleCommunicationAndConnectionCheckReachTheTerminal()
-        Dim address As String = FreeLoopbackAddress()
-        Dim terminal As New TerminalServer(address)
+        Dim port As Integer = FreeLoopbackPort()
+        Dim terminal As New TerminalServer("127.0.0.1:" & port)
         terminal.Start()
         Try
-            SetConfig("TerminalIP", address)
+            SetConfig("TerminalPort", port)
             FunctionInput.Amount = 1500
             FunctionInput.CurrencyCode = CEnums.EnuCurrencyCode.Dollar
+            FunctionInput.XField = "a&b c"
+            FunctionInput.Id = 42
             Form.PaymentSync()
             Assert.Equal(0, Form.ResultCode)
             Assert.Contains("C1500D0002", Form.txtLog.Text)
             Assert.Equal("1500", Viewer().Element("Amount").Value)
             Assert.Equal("0880001", Viewer().Element("TerminalId").Value)
+            Assert.Equal("000000042", Viewer().Element("Id").Value)
 
             Form.ShvaFullCommunication()
             Assert.Equal(0, Form.ResultCode)
@@ -40,12 +43,25 @@ Public Class TerminalTests
     End Sub
 
     <Fact>
-    Public Sub RefusedConnectionGives20006()
-        SetConfig("TerminalIP", FreeLoopbackAddress())
+    Public Sub RefusedConnectionAndTimeoutGive20006()
+        SetConfig("TerminalPort", FreeLoopbackPort())
         FunctionInput.Amount = 1500
         Form.PaymentSync()
         Assert.Equal(20006, Form.ResultCode)
         Assert.Equal("Terminal communication failed", Form.ResultDescription)
+
+        Dim silentTerminal As New TcpListener(IPAddress.Loopback, 0)
+        silentTerminal.Start()
+        Try
+            SetConfig("TerminalPort", CType(silentTerminal.LocalEndpoint, IPEndPoint).Port)
+            FunctionInput.TimeoutInSeconds = 1
+            Dim started As Date = Date.Now
+            Form.PaymentSync()
+            Assert.Equal(20006, Form.ResultCode)
+            Assert.InRange((Date.Now - started).TotalSeconds, 0, 30)
+        Finally
+            silentTerminal.Stop()
+        End Try
     End Sub
 
     Private Shared Function NewIntIn() As CIntIn

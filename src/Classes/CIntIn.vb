@@ -80,50 +80,39 @@ Public Class CIntIn
     Private Function BuildBTag() As String
         ' An empty or all-space card number leaves out the B tag.
         If CardNumber.Trim = "" Then Return ""
-        Dim sStr = "B" & CardNumber
-        Return sStr
+        Return "B" & CardNumber
     End Function
     Private Function BuildATag() As String
         If Track2.Trim = "" Then Return ""
-        Dim sStr = "A" & Track2
-        Return sStr
+        Return "A" & Track2
     End Function
     Private Function BuildCTag() As String
-        Dim sStr As String
         ' C is always present, even when Amount is 0. For example, Amount 1500 and StarsAmount 200
         ' give "C1500*200".
-        sStr = "C" & Amount.ToString
+        Dim sStr As String = "C" & Amount.ToString
         If StarsAmount > 0 Then
             sStr &= "*" & StarsAmount.ToString
         End If
         Return sStr
     End Function
     Private Function BuildDTag() As String
-        Dim iSub, iC1, iC2, iC3 As Integer
-        iC1 = CType(TransactionType, Integer)
-        iC2 = CType(CreditTerm, Integer)
-        iC3 = CType(CurrencyCode, Integer)
-        iSub = CType(TransactionCode, Integer)
         ' The formats set only minimum widths. For example, values 1, 1, 1 and 50 give "D011150",
         ' and a value above 9 in a one-digit slot shifts every later digit.
-        Dim sStr = "D" & iC1.ToString("00") & iC2.ToString("0") & iC3.ToString("0") & iSub.ToString("00")
-        Return sStr
+        Return "D" & CInt(TransactionType).ToString("00") & CInt(CreditTerm).ToString("0") & CInt(CurrencyCode).ToString("0") & CInt(TransactionCode).ToString("00")
     End Function
 
     Private Function BuildETag() As String
         ' Unlike B, this check does not trim, so a value of spaces still emits E.
         If AuthorizationNumber.Length = 0 Then Return ""
-        Dim sStr = "E" & AuthorizationNumber
-        Return sStr
+        Return "E" & AuthorizationNumber
     End Function
     Private Function BuildInstallmentTags() As String
         ' F, G and H appear together or not at all. For example, 3 payments of 400 then 300 give
         ' "F400G300H3".
         If NoPayments > 0 Then
-            Dim sTags As String = "F" & FirstPayment & _
+            Return "F" & FirstPayment & _
                    "G" & NotFirstPayment & _
                   "H" & NoPayments
-            Return sTags
         Else
             Return ""
         End If
@@ -131,41 +120,27 @@ Public Class CIntIn
 
     Private Function BuildITag() As String
         If ECRNumber <= 0 Then Return ""
-        Dim sStr = "I" & ECRNumber.ToString("000")
-        Return sStr
+        Return "I" & ECRNumber.ToString("000")
     End Function
     Private Function BuildJTag() As String
-        Dim iSub As Integer
-        iSub = CType(J, Integer)
         ' J is always sent; the zero member gives "J0".
-        Dim sStr = "J" & iSub.ToString("0")
-        Return sStr
+        Return "J" & CInt(J).ToString("0")
     End Function
     Private Function BuildZTag() As String
         If AddOnData.Length = 0 Then Return ""
-        Dim sStr = "Z" & AddOnData
-        Return sStr
+        Return "Z" & AddOnData
     End Function
     Private Function BuildXTag() As String
         If UserData.Length = 0 Then Return ""
-        Dim sStr = "X" & UserData
-        Return sStr
+        Return "X" & UserData
     End Function
     Private Function BuildSTag() As String
         If TerminalId.Length = 0 Then Return ""
-        Dim sStr = "S" & TerminalId.Trim
-        Return sStr
+        Return "S" & TerminalId.Trim
     End Function
     Private Function BuildYTag() As String
-        Dim i As Integer
-        ' ID is already an Integer, so the parse always succeeds and only ID > 0 decides. For
-        ' example, 42 gives "Y000000042".
-        If Integer.TryParse(ID, i) Then
-            Return IIf(ID > 0, "Y" & ID.ToString.PadLeft(9, "0"), String.Empty)
-        Else
-            Return String.Empty
-        End If
-
+        ' Only a positive ID is sent. For example, 42 gives "Y000000042".
+        Return IIf(ID > 0, "Y" & ID.ToString.PadLeft(9, "0"), String.Empty)
     End Function
 
     Public Sub New()

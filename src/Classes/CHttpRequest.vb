@@ -26,8 +26,7 @@ Public Class CHttpRequest
             hwrq.KeepAlive = False
             If TimeoutInSeconds > 0 Then hwrq.Timeout = TimeoutInSeconds * 1000
             Dim hwrp As WebResponse = hwrq.GetResponse()
-            Dim postreqreaderstream As System.IO.Stream = hwrp.GetResponseStream()
-            Dim objReader As New System.IO.StreamReader(postreqreaderstream)
+            Dim objReader As New System.IO.StreamReader(hwrp.GetResponseStream())
             ' sIntOt is assigned only on success; after a failure it keeps whatever the caller
             ' passed in.
             sIntOt = objReader.ReadToEnd
@@ -53,9 +52,7 @@ Public Class CHttpRequest
             ' A redirect reply is not followed; only this first response is read and shown.
             hwrq.AllowAutoRedirect = False
             Dim hwrp As WebResponse = hwrq.GetResponse()
-            Dim postreqreaderstream As System.IO.Stream = hwrp.GetResponseStream()
-            Dim objReader As System.IO.StreamReader
-            objReader = New System.IO.StreamReader(postreqreaderstream)
+            Dim objReader As New System.IO.StreamReader(hwrp.GetResponseStream())
             Dim sTableXmlOt As String = objReader.ReadToEnd
             objReader.Close()
             hwrp.Close()
@@ -78,10 +75,8 @@ Public Class CHttpRequest
             hwrq.KeepAlive = False
             If TimeoutInSeconds > 0 Then hwrq.Timeout = TimeoutInSeconds * 1000
             Dim hwrp As WebResponse = hwrq.GetResponse()
-            Dim postreqreaderstream As System.IO.Stream = hwrp.GetResponseStream()
-            Dim objReader As System.IO.StreamReader
-            objReader = New System.IO.StreamReader(postreqreaderstream)
-            Dim sTableXmlOt As String = objReader.ReadToEnd
+            Dim objReader As New System.IO.StreamReader(hwrp.GetResponseStream())
+            objReader.ReadToEnd()
             objReader.Close()
             hwrp.Close()
         Catch ex As Exception

@@ -10,7 +10,7 @@ Namespace Classes
     ''' </summary>
     Public Class CPosPrinter
 
-        Dim p As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
+        Dim p As Printer
         Private _path As String
 
         Public Sub New(AppPath As String)
@@ -232,7 +232,6 @@ Namespace Classes
         ''' afterwards.
         ''' </summary>
         Public Sub WriteLine(Text As String, Value As String)
-            Dim NewLine As Boolean = True
             Dim yPos As Single = p.CurrentY
             If Not RTL Then
                 AlignRight()
@@ -246,7 +245,7 @@ Namespace Classes
                     WriteLine(Text)
                     p.CurrentY = yPos
                     AlignRight()
-                    WriteLine((Value.PadLeft(20)))
+                    WriteLine(Value.PadLeft(20))
                 End If
             End If
         End Sub

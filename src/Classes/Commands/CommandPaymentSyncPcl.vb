@@ -76,9 +76,9 @@ Namespace Classes.Commands
             Dim oSettings As New XmlWriterSettings With {
                 .OmitXmlDeclaration = True,
                 .Indent = True,
-                .IndentChars = ("    ")
+                .IndentChars = "    "
             }
-            Dim xmlFinal As New System.Text.StringBuilder
+            Dim xmlFinal As New StringBuilder
             Using xw As XmlWriter = XmlWriter.Create(xmlFinal, oSettings)
                 xw.WriteStartElement("Request")
                 xw.WriteElementString("Command", Command)
@@ -154,7 +154,7 @@ Namespace Classes.Commands
                     ' Each Line element becomes one receipt line, in document order, after passing
                     ' through HebrewReverse.
                     For i As Integer = 0 To elements.Count - 1
-                        s.AppendLine(GlobalFunction.HebrewReverse(elements(i).Value.ToString))
+                        s.AppendLine(GlobalFunction.HebrewReverse(elements(i).Value))
                     Next
                     CustomerReceipt = s.ToString
                     Globals.Opener.txtCustomerReceipt.Text = CustomerReceipt
@@ -165,7 +165,7 @@ Namespace Classes.Commands
                     Dim s = New StringBuilder
                     Dim elements As IEnumerable(Of XElement) = tag.Elements("Line")
                     For i As Integer = 0 To elements.Count - 1
-                        s.AppendLine(GlobalFunction.HebrewReverse(elements(i).Value.ToString))
+                        s.AppendLine(GlobalFunction.HebrewReverse(elements(i).Value))
                     Next
                     MerchantReceipt = s.ToString
                     Globals.Opener.txtMerchantReceipt.Text = MerchantReceipt

@@ -136,7 +136,7 @@ Namespace Classes.Commands
                         ' Each Line passes through HebrewReverse and ends with a newline. A
                         ' receipt element with no Line children gives an empty receipt.
                         For i = 0 To elements.Count - 1
-                            sb.AppendLine(HebrewReverse(elements(i).Value.ToString))
+                            sb.AppendLine(HebrewReverse(elements(i).Value))
                         Next
                         CustomerReceipt = sb.ToString
                         Opener.txtCustomerReceipt.Text = CustomerReceipt
@@ -148,7 +148,7 @@ Namespace Classes.Commands
                         Dim sb As New StringBuilder
                         Dim elements = tempChild.Elements("Line")
                         For i = 0 To elements.Count - 1
-                            sb.AppendLine(HebrewReverse(elements(i).Value.ToString))
+                            sb.AppendLine(HebrewReverse(elements(i).Value))
                         Next
                         MerchantReceipt = sb.ToString
                         Opener.txtMerchantReceipt.Text = MerchantReceipt

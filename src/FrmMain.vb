@@ -86,7 +86,7 @@ Public Class FrmMain
         dgvQa.EndEdit()
         Dim row As DataGridViewRow = SelectedQaRow()
         If row Is Nothing Then Return
-        Call New cQaFile(QaFilePath).RenameRequestXmlDecsription(CStr(row.Cells(0).Value), CStr(row.Cells(1).Value))
+        Call New cQaFile(QaFilePath).RenameRequestXmlDescription(CStr(row.Cells(0).Value), CStr(row.Cells(1).Value))
         LoadQaFile()
     End Sub
 

@@ -8,7 +8,7 @@ Imports System.Xml.Linq
 Public Class cQaFile
 
     Property FullFilePath As String
-    Private Property ListViewQa As DataGridView
+    Private Property GridQa As DataGridView
 
     Public Function ParseQaFile() As Integer
 
@@ -24,7 +24,7 @@ Public Class cQaFile
             For Each Test As XElement In doc.Descendants("Test")
                 ' A Test without ID throws here and stops loading the remaining tests.
                 Dim oQaRecord As New cQaRecord(Test, Test.Element("ID").Value)
-                oQaRecord.ParseQaRecordAndAddToListView(ListViewQa)
+                oQaRecord.ParseQaRecordAndAddToGrid(GridQa)
             Next
 
         Catch noFile As FileNotFoundException
@@ -37,13 +37,13 @@ Public Class cQaFile
 
     End Function
 
-    Public Sub New(sQaFileName As String, lvQa As DataGridView)
+    Public Sub New(sQaFileName As String, dgvQa As DataGridView)
         Me.FullFilePath = sQaFileName
-        Me.ListViewQa = lvQa
+        Me.GridQa = dgvQa
     End Sub
 
     ''' <summary>
-    ''' ListViewQa stays Nothing with this constructor, so ParseQaFile adds no rows.
+    ''' GridQa stays Nothing with this constructor, so ParseQaFile adds no rows.
     ''' </summary>
     Public Sub New(sQaFileName As String)
         Me.FullFilePath = sQaFileName
@@ -110,7 +110,7 @@ Public Class cQaFile
     ''' Saves to the same config path as the delete. A Test without Description throws and returns
     ''' 1.
     ''' </summary>
-    Public Function RenameRequestXmlDecsription(id As String, description As String) As Integer
+    Public Function RenameRequestXmlDescription(id As String, description As String) As Integer
         Dim doc As XDocument = XDocument.Load(FullFilePath)
         Dim retVal As Integer = SmartRetailReturnCode.SRCodesIns.iSuccess
         Try
@@ -160,16 +160,16 @@ Public Class cQaRecord
         End Get
     End Property
 
-    Public Sub New(sRawQaRecord As XElement, iIndex As String)
-        Me.Index = iIndex
-        Me.RawQaRecord = sRawQaRecord
+    Public Sub New(rawQaRecord As XElement, index As String)
+        Me.Index = index
+        Me.RawQaRecord = rawQaRecord
     End Sub
 
-    Public Function ParseQaRecordAndAddToListView(lvQa As DataGridView) As Integer
+    Public Function ParseQaRecordAndAddToGrid(dgvQa As DataGridView) As Integer
 
         Dim RetVal As Integer = ParseQaRecord()
         If RetVal = SmartRetailReturnCode.SRCodesIns.iSuccess Then
-            RetVal = AddQaRecordToListView(lvQa)
+            RetVal = AddQaRecordToGrid(dgvQa)
         End If
         Return RetVal
     End Function
@@ -182,14 +182,14 @@ Public Class cQaRecord
         Return SmartRetailReturnCode.SRCodesIns.iSuccess
     End Function
 
-    Public Function AddQaRecordToListView(lvQa As DataGridView) As Integer
-        lvQa.Rows.Add(Index, Description)
+    Public Function AddQaRecordToGrid(dgvQa As DataGridView) As Integer
+        dgvQa.Rows.Add(Index, Description)
         ' The first row is reselected after every add, so row 0 ends up selected after a load.
-        lvQa.Rows(0).Selected = True
+        dgvQa.Rows(0).Selected = True
         Return SmartRetailReturnCode.SRCodesIns.iSuccess
     End Function
 
-    Private Function AddQaTotalRecordToListView(pTotalRecord As cTotalTran, lvQa As DataGridView) As Integer
+    Private Function AddQaTotalRecordToGrid(pTotalRecord As cTotalTran, dgvQa As DataGridView) As Integer
         Return SmartRetailReturnCode.SRCodesIns.iSuccess
     End Function
 

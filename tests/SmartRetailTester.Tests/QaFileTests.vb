@@ -60,7 +60,7 @@ Public Class QaFileTests
     Public Sub RenameOfATestWithoutDescriptionGives1()
         Dim fileName As String = TempQaFile()
         File.WriteAllText(fileName, "<Tests><Test><ID>7</ID><Request><Command>Swipe</Command></Request></Test></Tests>")
-        Assert.Equal(1, New cQaFile(fileName).RenameRequestXmlDecsription("7", "New name"))
+        Assert.Equal(1, New cQaFile(fileName).RenameRequestXmlDescription("7", "New name"))
         Assert.DoesNotContain("New name", File.ReadAllText(fileName))
     End Sub
 End Class
